@@ -1,0 +1,48 @@
+Option Compare Text
+Public Class ClassSorter
+    Public Class ListViewComparer
+        Implements IComparer
+        Private m_ColumnNumber As Integer
+        Private m_SortOrder As SortOrder
+        Public Sub New(ByVal column_number As Integer, ByVal sort_order As SortOrder)
+            m_ColumnNumber = column_number
+            m_SortOrder = sort_order
+        End Sub
+        Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements System.Collections.IComparer.Compare
+            Dim item_x As ListViewItem = DirectCast(x, ListViewItem)
+            Dim item_y As ListViewItem = DirectCast(y, ListViewItem)
+
+            Dim string_x As String
+            ' A row with fewer subitems than the sort column counts as empty instead of throwing.
+            If item_x.SubItems.Count <= m_ColumnNumber Then
+                string_x = ""
+            Else
+                string_x = item_x.SubItems(m_ColumnNumber).Text
+            End If
+
+            Dim string_y As String
+            If item_y.SubItems.Count <= m_ColumnNumber Then
+                string_y = ""
+            Else
+                string_y = item_y.SubItems(m_ColumnNumber).Text
+            End If
+
+            If m_SortOrder = SortOrder.Ascending Then
+                ' Cells compare by value only when both are numeric, so 9 sorts before 10. If
+                ' either is text, both compare as text.
+                If IsNumeric(string_x) And IsNumeric(string_y) Then
+                    Return Val(string_x).CompareTo(Val(string_y))
+                Else
+                    Return String.Compare(string_x, string_y)
+                End If
+            Else
+                ' Descending order swaps the operands rather than negating the result.
+                If IsNumeric(string_x) And IsNumeric(string_y) Then
+                    Return Val(string_y).CompareTo(Val(string_x))
+                Else
+                    Return String.Compare(string_y, string_x)
+                End If
+            End If
+        End Function
+    End Class
+End Class

@@ -1,0 +1,77 @@
+Option Compare Text
+
+Public Class Form3
+
+    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
+
+    End Sub
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtServName.TextChanged
+
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Gives focus back to the list before closing.
+        frmServerEditor.ListView1.Select()
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddSave.Click
+        ' The button caption picks add or edit mode. Option Compare Text makes this test ignore
+        ' case.
+        If btnAddSave.Text = "Add" Then
+            With frmServerEditor.ListView1.Items.Add(txtServName.Text)
+                .SubItems.Add(txtIP.Text & ":" & NumPort.Value.ToString)
+            End With
+            frmServerEditor.TextBox1.Text = ""
+            frmServerEditor.TextBox1.Text = "Windows Registry Editor Version 5.00" & Environment.NewLine & Environment.NewLine & "[HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL]" & Environment.NewLine
+            For i = 0 To frmServerEditor.ListView1.Items.Count - 1
+                frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & """" & frmServerEditor.ListView1.Items.Item(i).Text & """"
+                If frmServerEditor.ListView1.Items.Item(i).Checked = True Then
+                    frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & "=""*checked*" & frmServerEditor.ListView1.Items.Item(i).SubItems(1).Text & """" & Environment.NewLine
+                Else
+                    frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & "=""" & frmServerEditor.ListView1.Items.Item(i).SubItems(1).Text & """" & Environment.NewLine
+                End If
+            Next
+            frmServerEditor.ListView1.Select()
+            frmServerEditor.ListView1.Columns.Item(0).AutoResize(ColumnHeaderAutoResizeStyle.ColumnContent)
+            frmServerEditor.ListView1.Columns.Item(1).AutoResize(ColumnHeaderAutoResizeStyle.ColumnContent)
+            Me.Close()
+        ElseIf btnAddSave.Text = "Save" Then
+            Dim b As Integer
+            ' Keep the index so the edited item can be selected again after the rebuild.
+            b = frmServerEditor.ListView1.SelectedIndices(0)
+            frmServerEditor.ListView1.SelectedItems(0).Text = txtServName.Text
+            frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text = txtIP.Text & ":" & NumPort.Value.ToString
+            frmServerEditor.TextBox1.Text = ""
+            frmServerEditor.TextBox1.Text = "Windows Registry Editor Version 5.00" & Environment.NewLine & Environment.NewLine & "[HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL]" & Environment.NewLine
+            For ii = 0 To frmServerEditor.ListView1.Items.Count - 1
+                frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & """" & frmServerEditor.ListView1.Items.Item(ii).Text & """"
+                If frmServerEditor.ListView1.Items.Item(ii).Checked = True Then
+                    frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & "=""*checked*" & frmServerEditor.ListView1.Items.Item(ii).SubItems(1).Text & """" & Environment.NewLine
+                Else
+                    frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & "=""" & frmServerEditor.ListView1.Items.Item(ii).SubItems(1).Text & """" & Environment.NewLine
+                End If
+            Next
+
+            frmServerEditor.ListView1.Items.Item(b).Selected = True
+            frmServerEditor.ListView1.Select()
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Fields are filled only when the title is "Edit Selected", and that needs a selected item
+        ' with a second column.
+        If Me.Text = "Edit Selected" Then
+            txtServName.Text = frmServerEditor.ListView1.SelectedItems(0).Text
+            Dim PPort As String = ""
+            Dim PA As String = ""
+            For iii = (frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Length) - 5 To frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Length - 1
+                PA = PA & frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Chars(iii)
+            Next
+            PPort = frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Replace(":" & PA, "")
+            txtIP.Text = PPort
+            NumPort.Value = CDec(PA)
+        End If
+    End Sub
+End Class
