@@ -1,0 +1,101 @@
+Imports System.Reflection
+Imports System.Threading
+Imports Microsoft.Win32
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the program's own forms as the program joins them: all of it runs on one thread with a
+''' message loop, because the default form instances (frmMain, frmServerInfo...) belong to the
+''' thread that uses them. Message boxes are answered as a user would, from Answers.
+''' </summary>
+Module UI
+    Public Const ListKey As String = "SOFTWARE\COD2 SL"
+    Public Const OptionsKey As String = "SOFTWARE\COD2 SL-Options"
+    ''' <summary>The button to press on each message box, in order; with none left, the last button.</summary>
+    Public ReadOnly Answers As New Queue(Of String)
+    ''' <summary>Each message box shown, as its caption, a colon and its text.</summary>
+    Public ReadOnly Seen As New List(Of String)
+    Private Pump As Control
+    Private ReadOnly Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    Sub Run(ByVal action As Action)
+        If Pump Is Nothing Then
+            Dim ready As New ManualResetEvent(False)
+            Dim loopThread As New Thread(Sub()
+                                             Pump = New Control()
+                                             Pump.CreateControl()
+                                             Dim answering As New Windows.Forms.Timer With {.Interval = 50}
+                                             AddHandler answering.Tick, AddressOf AnswerBoxes
+                                             answering.Start()
+                                             ready.Set()
+                                             Application.Run()
+                                         End Sub)
+            loopThread.IsBackground = True
+            loopThread.Start()
+            ready.WaitOne()
+        End If
+        Dim failure As Exception = Nothing
+        Pump.Invoke(Sub()
+                        Try
+                            action()
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                    End Sub)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Function [Get](Of T)(ByVal read As Func(Of T)) As T
+        Dim result As T
+        Run(Sub() result = read())
+        Return result
+    End Function
+
+    Private Sub AnswerBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each box As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+            If box.GetType().Name <> "MessageBoxForm" OrElse Not box.Visible Then Continue For
+            Seen.Add(box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", Hidden).GetValue(box)))
+            Dim buttons As List(Of Button) = CType(box.GetType().GetField("buttons", Hidden).GetValue(box), Button()).Where(Function(b) b IsNot Nothing).ToList()
+            Dim wanted As String = If(Answers.Count > 0, Answers.Dequeue(), buttons.Last().Text)
+            buttons.First(Function(b) b.Text.Replace("&", "") = wanted).PerformClick()
+        Next
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's click, key or mouse would, by its On... method.</summary>
+    Sub Raise(ByVal target As Object, ByVal onEvent As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(onEvent, Hidden, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
+    End Sub
+
+    ''' <summary>
+    ''' Closes the program's windows, writes the options (agreement accepted, no launch timers, no
+    ''' status check at start, then "name=value" pairs separated by ";") and the servers as
+    ''' "name=ip:port" pairs, and opens the main window as the program starts it.
+    ''' </summary>
+    Function Start(ByVal options As String, ParamArray servers As String()) As COD2SM.frmMain
+        Run(Sub()
+                For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+                    f.Close()
+                Next
+                Seen.Clear()
+                WriteKey(OptionsKey, ("LIC=YES;1PN=False;3AE=False;4CS=False;5CM=0;" & options).Split(";"c))
+                WriteKey(ListKey, servers)
+                COD2SM.My.MyProject.Forms.frmMain.Show()
+            End Sub)
+        Return [Get](Function() COD2SM.My.MyProject.Forms.frmMain)
+    End Function
+
+    Sub WriteKey(ByVal path As String, ByVal pairs As String())
+        Registry.LocalMachine.DeleteSubKeyTree(path, False)
+        Dim key As RegistryKey = Registry.LocalMachine.CreateSubKey(path)
+        For Each pair As String In pairs.Where(Function(p) p.Contains("="))
+            Dim parts As String() = pair.Split(New Char() {"="c}, 2)
+            If parts(1) = "" Then key.DeleteValue(parts(0), False) Else key.SetValue(parts(0), parts(1))
+        Next
+        key.Close()
+    End Sub
+
+    Function ReadKey(ByVal path As String, ByVal name As String) As String
+        Return CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\" & path, name, Nothing))
+    End Function
+End Module
