@@ -16,12 +16,12 @@ Module Module1
     Public Const WM_LBUTTONDOWN = &H201
 
     ''' <summary>
-    ''' Drops characters from the front until the second character is a quote, then removes every
-    ''' quote, so one character before the first quote survives. For example, ab"c" becomes bc.
+    ''' Drops characters from the front until the first character is a quote, then removes every
+    ''' quote. For example, ab"c" becomes c.
     ''' </summary>
     Function StripNUM(ByVal txtToStrip As String) As String
         On Error Resume Next
-        Do Until txtToStrip.Chars(1) = """"
+        Do Until txtToStrip.Chars(0) = """"
             txtToStrip = txtToStrip.Remove(0, 1)
         Loop
         If txtToStrip.Contains("""") Then

@@ -25,14 +25,12 @@ Public Class frmServerInfo
                 End If
                 numToFind = numToFind + 1
             Loop
-            ' Only the result for "^9" decides whether the loop ends, because each check
-            ' overwrites counter.
+            ' Any code that is still present runs the replace pass again.
+            counter = 1
             where = 0
             Do Until where >= 10
                 If txtToStrip.Contains("^" & where) = True Then
                     counter = 0
-                Else
-                    counter = 1
                 End If
                 where = where + 1
             Loop

@@ -10,6 +10,7 @@ Imports Microsoft.Win32
 ''' thread that uses them. Message boxes are answered as a user would, from Answers.
 ''' </summary>
 Module UI
+    Public ReadOnly Here As String = AppDomain.CurrentDomain.BaseDirectory
     Public Const ListKey As String = "SOFTWARE\COD2 SL"
     Public Const OptionsKey As String = "SOFTWARE\COD2 SL-Options"
     ''' <summary>The button to press on each message box, in order; with none left, the last button.</summary>
@@ -99,3 +100,35 @@ Module UI
         Return CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\" & path, name, Nothing))
     End Function
 End Module
+
+''' <summary>
+''' The stand-in game server on 127.0.0.1 at a port, answering from a copy of the sample settings
+''' file (Settings) that a test may change; it is stopped on Dispose.
+''' </summary>
+Class StandInServer
+    Implements IDisposable
+    Public ReadOnly Settings As String = IO.Path.GetTempFileName()
+    Private ReadOnly Server As Process
+
+    Sub New(ByVal port As Integer)
+        IO.File.Copy(IO.Path.Combine(Here, "server.cfg"), Settings, True)
+        Server = Process.Start("mono", """" & IO.Path.Combine(Here, "GameServer.exe") & """ " & port & " " & Settings)
+        Dim query As Byte() = Text.Encoding.GetEncoding(28591).GetBytes(New String(Chr(255), 4) & "getstatus")
+        Using probe As New Net.Sockets.UdpClient()
+            probe.Client.ReceiveTimeout = 200
+            For attempt As Integer = 1 To 50
+                Try
+                    probe.Send(query, query.Length, "127.0.0.1", port)
+                    probe.Receive(Nothing)
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                End Try
+            Next
+        End Using
+    End Sub
+
+    Sub Dispose() Implements IDisposable.Dispose
+        Server.Kill()
+        IO.File.Delete(Settings)
+    End Sub
+End Class
