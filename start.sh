@@ -8,8 +8,9 @@ dotnet build src/COD2SM.vbproj -nologo -v q
 for stub in CoD2MP_s RegEdit GameServer; do
   dotnet build "stubs/$stub/$stub.vbproj" -nologo -v q -p:OutDir="$out/"
 done
-chmod +x "$out/RegEdit.exe"
+# The server editor writes its .reg files to C:\, which MONO_IOMAP maps to the folder C: here.
+mkdir -p "$out/C:"
 mono "$out/GameServer.exe" 28960 "$PWD/stubs/GameServer/server.cfg" &
 trap "kill $!" EXIT
 cd "$out"
-MONO_IOMAP=all PATH="$out:$PATH" mono COD2SM.exe
+MONO_IOMAP=all mono COD2SM.exe

@@ -64,11 +64,11 @@ Public Class frmMain
     End Sub
 
     Public Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "h", CStr(Me.Height), Microsoft.Win32.RegistryValueKind.String)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "w", CStr(Me.Width), Microsoft.Win32.RegistryValueKind.String)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "c1w", CStr(lstServers.Columns(0).Width), Microsoft.Win32.RegistryValueKind.String)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "c2w", CStr(lstServers.Columns(1).Width), Microsoft.Win32.RegistryValueKind.String)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "c3w", CStr(lstServers.Columns(2).Width), Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "h", Me.Height, Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "w", Me.Width, Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "c1w", lstServers.Columns(0).Width, Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "c2w", lstServers.Columns(1).Width, Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "c3w", lstServers.Columns(2).Width, Microsoft.Win32.RegistryValueKind.String)
         End
     End Sub
 
@@ -195,13 +195,14 @@ Public Class frmMain
             Key = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\COD2 SL")
             If Not Key Is Nothing Then
                 cvalue = True
+                Key.Close()
             End If
         Finally
             My.Computer.Registry.LocalMachine.Close()
         End Try
 
         If cvalue = False Then
-            Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\COD2 SL")
+            Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\COD2 SL").Close()
         End If
 
         Dim SubKey As Microsoft.Win32.RegistryKey
@@ -223,6 +224,7 @@ Public Class frmMain
             itm.SubItems.Add("")
 
         Next
+        SubKey.Close()
         Microsoft.Win32.Registry.LocalMachine.Close()
     End Sub
 

@@ -13,8 +13,8 @@ Public Class frmServerEditor
     ''' </summary>
     Private Sub frmServerEditor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'sav size
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "h2", CStr(Me.Height), RegistryValueKind.String)
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "w2", CStr(Me.Width), RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "h2", Me.Height, RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "w2", Me.Width, RegistryValueKind.String)
     End Sub
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -201,6 +201,7 @@ Public Class frmServerEditor
         ' Call GetValueNames to get a list of all of the 
         ' values in the regisity key.
         Dim vals() As String = rk.GetValueNames()
+        rk.Close()
         ' With no values, LBound is 0 and UBound is -1, so the loop runs zero times.
         For count = LBound(vals) To UBound(vals)
             elem = ListView1.Items.Add(vals(count))

@@ -63,6 +63,19 @@ Module UI
         Next
     End Sub
 
+    ''' <summary>Types a path into the save dialog once it shows, and presses its Save button.</summary>
+    Sub SaveAs(ByVal dialog As FileDialog, ByVal path As String)
+        Dim typing As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler typing.Tick, Sub()
+                                    Dim save As Button = CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button)
+                                    If Not save.CanSelect Then Return
+                                    typing.Stop()
+                                    CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = path
+                                    save.PerformClick()
+                                End Sub
+        typing.Start()
+    End Sub
+
     ''' <summary>Raises a control's event as the user's click, key or mouse would, by its On... method.</summary>
     Sub Raise(ByVal target As Object, ByVal onEvent As String, ByVal args As EventArgs)
         target.GetType().GetMethod(onEvent, Hidden, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
@@ -79,6 +92,8 @@ Module UI
                     f.Close()
                 Next
                 Seen.Clear()
+                ' The program writes its .reg files to C:\; under MONO_IOMAP that is the folder C: here.
+                IO.Directory.CreateDirectory(IO.Path.Combine(Here, "C:"))
                 WriteKey(OptionsKey, ("LIC=YES;1PN=False;3AE=False;4CS=False;5CM=0;" & options).Split(";"c))
                 WriteKey(ListKey, servers)
                 COD2SM.My.MyProject.Forms.frmMain.Show()
@@ -96,8 +111,18 @@ Module UI
         key.Close()
     End Sub
 
+    ''' <summary>The servers in the registry as "name=value", in name order.</summary>
+    Function ListInRegistry() As String()
+        Using key As RegistryKey = Registry.LocalMachine.OpenSubKey(ListKey)
+            Return key.GetValueNames().OrderBy(Function(n) n).Select(Function(n) n & "=" & CStr(key.GetValue(n))).ToArray()
+        End Using
+    End Function
+
     Function ReadKey(ByVal path As String, ByVal name As String) As String
-        Return CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\" & path, name, Nothing))
+        ' Opened and closed here: a key left open keeps Mono from seeing what RegEdit.exe imports.
+        Using key As RegistryKey = Registry.LocalMachine.OpenSubKey(path)
+            Return CStr(key.GetValue(name))
+        End Using
     End Function
 End Module
 
