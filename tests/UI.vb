@@ -17,34 +17,48 @@ Module UI
     Public ReadOnly Answers As New Queue(Of String)
     ''' <summary>Each message box shown, as its caption, a colon and its text.</summary>
     Public ReadOnly Seen As New List(Of String)
-    Private Pump As Control
+    Private ReadOnly Steps As New Concurrent.BlockingCollection(Of Action)
+    Private Started As Boolean
+    Private PumpFailure As Exception
     Private ReadOnly Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
     Sub Run(ByVal action As Action)
-        If Pump Is Nothing Then
-            Dim ready As New ManualResetEvent(False)
-            Dim loopThread As New Thread(Sub()
-                                             Pump = New Control()
-                                             Pump.CreateControl()
-                                             Dim answering As New Windows.Forms.Timer With {.Interval = 50}
-                                             AddHandler answering.Tick, AddressOf AnswerBoxes
-                                             answering.Start()
-                                             ready.Set()
-                                             Application.Run()
-                                         End Sub)
-            loopThread.IsBackground = True
-            loopThread.Start()
-            ready.WaitOne()
+        If Not Started Then
+            Started = True
+            Dim programThread As New Thread(AddressOf Pump) With {.IsBackground = True}
+            programThread.Start()
         End If
+        Dim done As New ManualResetEventSlim()
         Dim failure As Exception = Nothing
-        Pump.Invoke(Sub()
-                        Try
-                            action()
-                        Catch ex As Exception
-                            failure = ex
-                        End Try
-                    End Sub)
+        Steps.Add(Sub()
+                      Try
+                          action()
+                      Catch ex As Exception
+                          failure = ex
+                      End Try
+                      done.Set()
+                  End Sub)
+        While Not done.Wait(1000)
+            If PumpFailure IsNot Nothing Then Throw New Exception("The program's thread failed", PumpFailure)
+        End While
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>The program's thread: it handles the windows' messages and takes the tests' steps in turn.</summary>
+    Private Sub Pump()
+        Dim answering As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler answering.Tick, AddressOf AnswerBoxes
+        answering.Start()
+        Try
+            Do
+                Application.DoEvents()
+                Dim nextStep As Action = Nothing
+                If Steps.TryTake(nextStep, 10) Then nextStep()
+            Loop
+        Catch ex As Exception
+            PumpFailure = ex
+            IO.File.WriteAllText("/tmp/pumpfailure.txt", ex.ToString())
+        End Try
     End Sub
 
     Function [Get](Of T)(ByVal read As Func(Of T)) As T
@@ -88,17 +102,39 @@ Module UI
     ''' </summary>
     Function Start(ByVal options As String, ParamArray servers As String()) As COD2SM.frmMain
         Run(Sub()
-                For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-                    f.Close()
-                Next
+                CloseAll()
                 Seen.Clear()
                 ' The program writes its .reg files to C:\; under MONO_IOMAP that is the folder C: here.
                 IO.Directory.CreateDirectory(IO.Path.Combine(Here, "C:"))
                 WriteKey(OptionsKey, ("LIC=YES;1PN=False;3AE=False;4CS=False;5CM=0;" & options).Split(";"c))
                 WriteKey(ListKey, servers)
+            End Sub)
+        Return Reopen()
+    End Function
+
+    ''' <summary>Closes the program's windows and opens the main window again, as a restart does.</summary>
+    Function Reopen() As COD2SM.frmMain
+        Run(Sub()
+                CloseAll()
                 COD2SM.My.MyProject.Forms.frmMain.Show()
             End Sub)
         Return [Get](Function() COD2SM.My.MyProject.Forms.frmMain)
+    End Function
+
+    Sub CloseAll()
+        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+            f.Close()
+        Next
+    End Sub
+
+    ''' <summary>The lines that the game client stand-in logged, waiting up to 10 s for count of them.</summary>
+    Function ClientLog(ByVal count As Integer) As String()
+        Dim log As String = IO.Path.Combine(Here, "CoD2MP_s.log")
+        For attempt As Integer = 1 To 100
+            If IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Length >= count Then Exit For
+            Thread.Sleep(100)
+        Next
+        Return If(IO.File.Exists(log), IO.File.ReadAllLines(log), New String() {})
     End Function
 
     Sub WriteKey(ByVal path As String, ByVal pairs As String())
@@ -155,5 +191,56 @@ Class StandInServer
     Sub Dispose() Implements IDisposable.Dispose
         Server.Kill()
         IO.File.Delete(Settings)
+    End Sub
+End Class
+
+''' <summary>
+''' The built program started from a folder as a user starts it, in a process of its own, so that
+''' its End is never reached in the test process; xdotool finds its windows, clicks and types.
+''' </summary>
+Class RunningProgram
+    Implements IDisposable
+    Public ReadOnly Program As Process
+
+    Sub New(Optional ByVal folder As String = Nothing)
+        UI.Run(AddressOf CloseAll)
+        Dim start As New ProcessStartInfo("mono", "COD2SM.exe") With {.WorkingDirectory = If(folder, Here), .UseShellExecute = False}
+        start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Program = Process.Start(start)
+    End Sub
+
+    ''' <summary>Waits up to 20 s for a shown window whose name matches, then 1 s more, and returns its id.</summary>
+    Function Window(ByVal name As String) As String
+        For attempt As Integer = 1 To 200
+            Dim found As String = Xdo("search --onlyvisible --name """ & name & """")
+            If found <> "" Then
+                ' Gives the program time to finish what it does once the window shows.
+                Thread.Sleep(1000)
+                Return found.Split(CChar(vbLf))(0)
+            End If
+            Thread.Sleep(100)
+        Next
+        Throw New TimeoutException("No window " & name)
+    End Function
+
+    Shared Function Xdo(ByVal arguments As String) As String
+        Using xdotool As Process = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output As String = xdotool.StandardOutput.ReadToEnd()
+            xdotool.WaitForExit()
+            Return output.Trim()
+        End Using
+    End Function
+
+    Sub Click(ByVal window As String, ByVal x As Integer, ByVal y As Integer)
+        Xdo("mousemove --window " & window & " " & x & " " & y & " click 1")
+        Thread.Sleep(300)
+    End Sub
+
+    Function Ended() As Boolean
+        Return Program.WaitForExit(15000)
+    End Function
+
+    Sub Dispose() Implements IDisposable.Dispose
+        If Not Program.HasExited Then Program.Kill()
     End Sub
 End Class

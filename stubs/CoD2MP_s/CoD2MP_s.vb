@@ -5,6 +5,8 @@ Module CoD2MP_s
     Sub Main(ByVal args As String())
         Dim line As String = String.Join(" ", args)
         Console.WriteLine(line)
-        IO.File.AppendAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CoD2MP_s.log"), line & Environment.NewLine)
+        ' The program starts it as "folder\CoD2MP_s.exe", so its own path can hold a backslash.
+        Dim folder As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location.Replace("\"c, IO.Path.DirectorySeparatorChar))
+        IO.File.AppendAllText(IO.Path.Combine(folder, "CoD2MP_s.log"), line & Environment.NewLine)
     End Sub
 End Module
