@@ -92,8 +92,9 @@ Public Class UDPClass
             ' Runs on a thread-pool thread; Listen is updated with the sender's endpoint.
             iBytesReceived = UDPSocket.EndReceiveFrom(ar, Listen)
             If iBytesReceived > 0 Then
-                _ServerResponseReceived = True
+                ' The text is stored before the flag is set, so a waiting caller never reads it empty.
                 _ServerResponse = System.Text.Encoding.ASCII.GetString(_ReceiveBuffer, 0, iBytesReceived)
+                _ServerResponseReceived = True
                 ' Re-armed so later datagrams are also received; each one overwrites
                 ' _ServerResponse.
                 UDPSocket.BeginReceiveFrom(_ReceiveBuffer, 0, _ReceiveBuffer.Length, SocketFlags.None, Listen, AddressOf ReceivePacket, Nothing)

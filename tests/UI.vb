@@ -41,6 +41,8 @@ Module UI
         While Not done.Wait(1000)
             If PumpFailure IsNot Nothing Then Throw New Exception("The program's thread failed", PumpFailure)
         End While
+        failure = If(failure, PumpFailure)
+        PumpFailure = Nothing
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -49,6 +51,8 @@ Module UI
         Dim answering As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler answering.Tick, AddressOf AnswerBoxes
         answering.Start()
+        ' An exception in an event fails the step that runs, instead of opening Mono's error window.
+        AddHandler Application.ThreadException, Sub(sender, e) PumpFailure = e.Exception
         Try
             Do
                 Application.DoEvents()
@@ -57,7 +61,6 @@ Module UI
             Loop
         Catch ex As Exception
             PumpFailure = ex
-            IO.File.WriteAllText("/tmp/pumpfailure.txt", ex.ToString())
         End Try
     End Sub
 
@@ -183,6 +186,7 @@ Class StandInServer
                     probe.Receive(Nothing)
                     Exit For
                 Catch ex As Net.Sockets.SocketException
+                    If attempt = 50 Then Throw
                 End Try
             Next
         End Using
@@ -190,6 +194,7 @@ Class StandInServer
 
     Sub Dispose() Implements IDisposable.Dispose
         Server.Kill()
+        Server.WaitForExit()
         IO.File.Delete(Settings)
     End Sub
 End Class
