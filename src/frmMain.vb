@@ -268,6 +268,7 @@ Public Class frmMain
     End Sub
 
     Private Sub Label3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblAbout1.MouseMove
+        lblAbout2.Top = lblAbout1.Top : lblAbout2.Left = lblAbout1.Left
         lblAbout1.Visible = False
         lblAbout2.Visible = True
     End Sub

@@ -53,6 +53,7 @@ Public Class StartTests
         UI.Run(Sub()
                    UI.Raise(main.lblAbout1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0))
                    Assert.Equal({False, True}, {main.lblAbout1.Visible, main.lblAbout2.Visible})
+                   Assert.Equal(main.lblAbout1.Location, main.lblAbout2.Location)
                    UI.Raise(main.lblAbout2, "OnClick", EventArgs.Empty)
                    Dim about As COD2SM.frmAbout = COD2SM.My.MyProject.Forms.frmAbout
                    Assert.True(about.Visible)
