@@ -21,7 +21,7 @@ Module Module1
     ''' </summary>
     Function StripNUM(ByVal txtToStrip As String) As String
         On Error Resume Next
-        Do Until txtToStrip.Chars(0) = """"
+        Do Until txtToStrip.Length = 0 OrElse txtToStrip.Chars(0) = """"
             txtToStrip = txtToStrip.Remove(0, 1)
         Loop
         If txtToStrip.Contains("""") Then
@@ -56,17 +56,19 @@ Module Module1
             ' On Error Resume Next is set, so a failed CInt or query moves on to the next
             ' statement instead of stopping the loop.
             If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
-                If objGameInfo.Server.Name.Length > 0 Then
+                If Len(objGameInfo.Server.Name) > 0 Then
                     frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                 Else
                     ' A reply with an empty server name is not taken as an answer, so the server
                     ' is queried a second time before it is marked OFFLINE.
                     If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
-                        If objGameInfo.Server.Name.Length > 0 Then
+                        If Len(objGameInfo.Server.Name) > 0 Then
                             frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                         Else
                             frmMain.lstServers.Items(check).SubItems(2).text = "OFFLINE"
                         End If
+                    Else
+                        frmMain.lstServers.Items(check).SubItems(2).text = "OFFLINE"
                     End If
                 End If
             Else
@@ -104,15 +106,17 @@ Module Module1
                 Dim objGameInfo As New classGameServerResponse
                 On Error Resume Next
                 If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
-                    If objGameInfo.Server.Name.Length > 0 Then
+                    If Len(objGameInfo.Server.Name) > 0 Then
                         frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                     Else
                         If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
-                            If objGameInfo.Server.Name.Length > 0 Then
+                            If Len(objGameInfo.Server.Name) > 0 Then
                                 frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                             Else
                                 frmMain.lstServers.Items(check).SubItems(2).text = "OFFLINE"
                             End If
+                        Else
+                            frmMain.lstServers.Items(check).SubItems(2).text = "OFFLINE"
                         End If
                     End If
                 Else
@@ -147,15 +151,17 @@ Module Module1
                 Dim objGameInfo As New classGameServerResponse
                 On Error Resume Next
                 If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
-                    If objGameInfo.Server.Name.Length > 0 Then
+                    If Len(objGameInfo.Server.Name) > 0 Then
                         frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                     Else
                         If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
-                            If objGameInfo.Server.Name.Length > 0 Then
+                            If Len(objGameInfo.Server.Name) > 0 Then
                                 frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                             Else
                                 frmMain.lstServers.Items(check).SubItems(2).text = "OFFLINE"
                             End If
+                        Else
+                            frmMain.lstServers.Items(check).SubItems(2).text = "OFFLINE"
                         End If
                     End If
                 Else

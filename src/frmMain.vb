@@ -367,15 +367,17 @@ Public Class frmMain
         GameServer = New classGameServerResponse
         On Error Resume Next
         If GameServer.GetGameInfo(IP, Port) Then
-            If GameServer.Server.Name.Length > 0 Then
+            If Len(GameServer.Server.Name) > 0 Then
                 lstServers.Items(index).SubItems(2).text = "OK"
             Else
                 If GameServer.GetGameInfo(IP, Port) Then
-                    If GameServer.Server.Name.Length > 0 Then
+                    If Len(GameServer.Server.Name) > 0 Then
                         lstServers.Items(index).SubItems(2).text = "OK"
                     Else
                         lstServers.Items(index).SubItems(2).text = "OFFLINE"
                     End If
+                Else
+                    lstServers.Items(index).SubItems(2).text = "OFFLINE"
                 End If
             End If
 
@@ -497,6 +499,7 @@ Public Class frmMain
         Dim IP As Object = ""
         Dim GameServer As classGameServerResponse
         Dim Port As Object = ""
+        If lstServers.SelectedItems.Count = 0 Then MsgBox("No Server Selected!", MsgBoxStyle.Critical, "Error") : Exit Sub
         index = lstServers.SelectedItems(0).Index
 
 
@@ -509,15 +512,17 @@ Public Class frmMain
         GameServer = New classGameServerResponse
         On Error Resume Next
         If GameServer.GetGameInfo(IP, Port) Then
-            If GameServer.Server.Name.Length > 0 Then
+            If Len(GameServer.Server.Name) > 0 Then
                 lstServers.Items(index).SubItems(2).text = "OK"
             Else
                 If GameServer.GetGameInfo(IP, Port) Then
-                    If GameServer.Server.Name.Length > 0 Then
+                    If Len(GameServer.Server.Name) > 0 Then
                         lstServers.Items(index).SubItems(2).text = "OK"
                     Else
                         lstServers.Items(index).SubItems(2).text = "OFFLINE"
                     End If
+                Else
+                    lstServers.Items(index).SubItems(2).text = "OFFLINE"
                 End If
             End If
 

@@ -58,7 +58,7 @@ Public Class frmServerInfo
             fsa.Server.ping = frmMain.txtPing.Text
             txtIPa.Text = fsa.Server.IP
             ' A reply with an empty server name is shown the same way as no reply at all.
-            If fsa.Server.Name.Length > 0 Then
+            If Len(fsa.Server.Name) > 0 Then
                 txtname.Text = StripCol(fsa.Server.Name)
                 txtPing.Text = fsa.Server.ping
                 txtSV.Text = fsa.Server.shortversion

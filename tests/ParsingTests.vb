@@ -15,6 +15,11 @@ Public Class ParsingTests
     <Fact>
     Sub PlayerNamesLoseTheirScoreQuotesAndColourCodes()
         Assert.Equal("^3Sarge Miller", COD2SM.Module1.StripNUM("12 48 ""^3Sarge Miller"""))
+        Dim unquoted As String = Nothing
+        Dim stripping As New Threading.Thread(Sub() unquoted = COD2SM.Module1.StripNUM("12 48 Sarge"))
+        stripping.Start()
+        If Not stripping.Join(5000) Then stripping.Abort()
+        Assert.Equal("", unquoted)
         Dim info As COD2SM.frmServerInfo = UI.Get(Function() COD2SM.My.MyProject.Forms.frmServerInfo)
         Assert.Equal("Sarge Miller", UI.Get(Function() info.StripCol("^3Sarge ^7Miller")))
         Assert.Equal("Name", UI.Get(Function() info.StripCol("^^91Name")))

@@ -41,7 +41,27 @@ Public Class StatusTests
                        Assert.True(main.menuSrvs.Visible)
                        main.CancelToolStripMenuItem.PerformClick()
                        Assert.False(main.menuSrvs.Visible)
+                       main.lstServers.SelectedItems.Clear()
+                       main.SelectedServerToolStripMenuItem.PerformClick()
                    End Sub)
+            Assert.Equal({"Error: No Server Selected!"}, UI.Seen)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub AReplyWithoutAServerNameIsOffline()
+        Using server As New StandInServer(28972)
+            IO.File.WriteAllText(server.Settings, "mapname mp_toujane" & vbLf)
+            Dim main As COD2SM.frmMain = UI.Start("", "A=*checked*127.0.0.1:28972", "C=127.0.0.1:28972")
+            Dim button As Action = Sub() main.btnRfrsh.PerformClick()
+            Dim rightClick As Action = Sub() UI.Raise(main.lstServers, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+            Assert.Equal("OFFLINE,", StatusAfter(main, button, Function() main.CheckedServersToolStripMenuItem))
+            Assert.Equal(",OFFLINE", StatusAfter(main, button, Function() main.UncheckedServersToolStripMenuItem))
+            Assert.Equal("OFFLINE,OFFLINE", StatusAfter(main, button, Function() main.AllServeraToolStripMenuItem))
+            Assert.Equal(",OFFLINE", StatusAfter(main, button, Function() main.SelectedServerToolStripMenuItem))
+            Assert.Equal(",OFFLINE", StatusAfter(main, rightClick, Function() main.GetStatusToolStripMenuItem))
+            UI.Run(Sub() main.btnServInfo.PerformClick())
+            Assert.Equal("Server Offline!", UI.Get(Function() COD2SM.My.MyProject.Forms.frmServerInfo.txtname.Text))
         End Using
     End Sub
 
