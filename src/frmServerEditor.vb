@@ -91,8 +91,8 @@ Public Class frmServerEditor
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        SaveFileDialog1.ShowDialog()
-        ' Nothing is written while FileName is empty.
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then SaveFileDialog1.FileName = ""
+        ' Nothing is written while FileName is empty, as it is after Cancel.
         If SaveFileDialog1.FileName <> "" Then
 
             Dim iw As Integer
@@ -100,7 +100,7 @@ Public Class frmServerEditor
             TextBox1.Text = "Windows Registry Editor Version 5.00" & Environment.NewLine & Environment.NewLine & "[HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL]" & Environment.NewLine
 
             For iw = 0 To ListView1.Items.Count - 1
-                TextBox1.Text = TextBox1.Text & Chr(34) & ListView1.Items(iw).Text & Chr(34)
+                TextBox1.Text = TextBox1.Text & Chr(34) & ListView1.Items(iw).Text.Replace("\", "\\").Replace("""", "\""") & Chr(34)
                 ' No "*checked*" prefix is written here, so checked marks are not carried into the
                 ' exported file.
                 TextBox1.Text = TextBox1.Text & "=" & Chr(34) & ListView1.Items(iw).SubItems(1).Text & Chr(34) & Environment.NewLine
@@ -137,7 +137,7 @@ Public Class frmServerEditor
             Dim iw As Integer
             For iw = 0 To ListView1.Items.Count - 1
                 ListView1.Items(iw).Selected = True
-                TextBox1.Text = TextBox1.Text & Chr(34) & ListView1.SelectedItems(0).Text & Chr(34)
+                TextBox1.Text = TextBox1.Text & Chr(34) & ListView1.SelectedItems(0).Text.Replace("\", "\\").Replace("""", "\""") & Chr(34)
                 TextBox1.Text = TextBox1.Text & "=" & Chr(34) & ListView1.SelectedItems(0).SubItems(1).Text & Chr(34) & Environment.NewLine
             Next
             Dim restart1 As String = "RegEdit.exe /s C:\codsl.reg"
@@ -157,7 +157,7 @@ Public Class frmServerEditor
 
             Dim iw As Integer
             For iw = 0 To ListView1.Items.Count - 1
-                TextBox1.Text = TextBox1.Text & Chr(34) & ListView1.Items(iw).Text & Chr(34)
+                TextBox1.Text = TextBox1.Text & Chr(34) & ListView1.Items(iw).Text.Replace("\", "\\").Replace("""", "\""") & Chr(34)
                 If ListView1.Items(iw).Checked = True Then
                     TextBox1.Text = TextBox1.Text & "=" & Chr(34) & "*checked*" & ListView1.Items(iw).SubItems(1).Text & Chr(34) & Environment.NewLine
                 Else

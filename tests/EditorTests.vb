@@ -88,6 +88,8 @@ Public Class EditorTests
                    Editor().Button3.PerformClick()
                    Editor().Button4.PerformClick()
                    Enter("Gamma", "127.0.0.1", 28962)
+                   UI.SaveAs(Editor().SaveFileDialog1, Nothing)
+                   Editor().Button3.PerformClick()
                    Editor().Button10.PerformClick()
                    Assert.Equal(saved, Rows(Editor().ListView1))
                End Sub)

@@ -80,13 +80,14 @@ Module UI
         Next
     End Sub
 
-    ''' <summary>Types a path into the save dialog once it shows, and presses its Save button.</summary>
+    ''' <summary>Types a path into the save dialog once it shows, and presses its Save button; with no path, its Cancel button.</summary>
     Sub SaveAs(ByVal dialog As FileDialog, ByVal path As String)
         Dim typing As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler typing.Tick, Sub()
                                     Dim save As Button = CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button)
                                     If Not save.CanSelect Then Return
                                     typing.Stop()
+                                    If path Is Nothing Then CType(GetType(FileDialog).GetField("cancelButton", Hidden).GetValue(dialog), Button).PerformClick() : Return
                                     CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = path
                                     save.PerformClick()
                                 End Sub

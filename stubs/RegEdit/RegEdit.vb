@@ -1,8 +1,8 @@
 ' Stand-in for Windows' registry editor RegEdit.exe, which is not on this machine:
 ' "RegEdit.exe /s FILE" imports the .reg file FILE into the registry that Mono provides. A line
 ' "[-KEY]" deletes KEY with its subkeys, "[KEY]" opens or creates KEY, and a line "name"="value"
-' sets a string value under the key opened last. Only HKEY_LOCAL_MACHINE keys are written by the
-' program; the header line is skipped.
+' sets a string value under the key opened last (a \ escapes a \ or " in them). Only
+' HKEY_LOCAL_MACHINE keys are written by the program; the header line is skipped.
 Module RegEdit
     Sub Main(ByVal args As String())
         Dim key As Microsoft.Win32.RegistryKey = Nothing
@@ -18,9 +18,14 @@ Module RegEdit
                 End If
             ElseIf line.StartsWith("""") And key IsNot Nothing Then
                 Dim parts As String() = line.Split(New String() {"""="""}, 2, StringSplitOptions.None)
-                key.SetValue(parts(0).Substring(1), parts(1).Substring(0, parts(1).Length - 1))
+                key.SetValue(Unescape(parts(0).Substring(1)), Unescape(parts(1).Substring(0, parts(1).Length - 1)))
             End If
         Next
         If key IsNot Nothing Then key.Close()
     End Sub
+
+    ' In a .reg string, a backslash stands before each \ and " that belongs to the text.
+    Function Unescape(ByVal text As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(text, "\\(.)", "$1")
+    End Function
 End Module
