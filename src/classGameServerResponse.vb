@@ -51,8 +51,8 @@ Public Class classGameServerResponse
         ' The reply is empty on timeout; then False is returned and Players and Server keep their
         ' earlier values.
         If Len(sPlayers) > 0 And Len(sServer) > 0 Then
-            Phaseplayers(sPlayers)
-            PhaseServer(sServer)
+            ParsePlayers(sPlayers)
+            ParseServer(sServer)
             Return True
 
         Else
@@ -73,11 +73,11 @@ Public Class classGameServerResponse
         Dim message As Byte() = System.Text.Encoding.ASCII.GetBytes("....getstatus" & vbNullChar)
         Dim i As Integer
         For i = 0 To 3
-            message(i) = System.Convert.ToByte(&HFF)
+            message(i) = &HFF
         Next i
         Return message
     End Function
-    Private Sub Phaseplayers(ByVal ServerResponse As String)
+    Private Sub ParsePlayers(ByVal ServerResponse As String)
         Dim i As Integer
         Dim Index As Integer
         Dim sPlayers As String
@@ -112,7 +112,7 @@ Public Class classGameServerResponse
 
 
     End Sub
-    Private Sub PhaseServer(ByVal ServerResponse As String)
+    Private Sub ParseServer(ByVal ServerResponse As String)
         Dim i As Object
         Dim sServer As String
         sServer = ServerResponse
@@ -126,7 +126,7 @@ Public Class classGameServerResponse
         ' Reading past the last element, or a value that fails conversion, jumps to NextTag and
         ' ends the parse. Keys after that point are not read.
         On Error GoTo NextTag
-        For i = 1 To 200 Step 1
+        For i = 1 To 200
             If Attributes(i) = "sv_hostname" Then Server.Name = Attributes(i + 1)
             If Attributes(i) = "g_gametype" Then Server.GameType = Attributes(i + 1)
             If Attributes(i) = "mapname" Then Server.Map = Attributes(i + 1)
