@@ -45,63 +45,62 @@ Public Class frmServerInfo
     ''' until tmrBtns ticks, 250 ms later.
     ''' </summary>
     Public Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
-        Dim sd As Form = New frmServerInfo()
         frmMain.btnServInfo.Enabled = False
         btnRefresh.Enabled = False
         btnNext.Enabled = False
         btnPrev.Enabled = False
-        Dim fsa As New classGameServerResponse
+        Dim GameServer As New classGameServerResponse
         ' PortFA must hold an integer. If it does not, CInt throws here with no handler, and the
         ' buttons stay disabled because the timer is never started.
-        If fsa.GetGameInfo(frmMain.ipFA.Text, CInt(frmMain.PortFA.Text)) Then
+        If GameServer.GetGameInfo(frmMain.ipFA.Text, CInt(frmMain.PortFA.Text)) Then
             ' The ping shown is the one from the main form's list, not one measured by this query.
-            fsa.Server.ping = frmMain.txtPing.Text
-            txtIPa.Text = fsa.Server.IP
+            GameServer.Server.ping = frmMain.txtPing.Text
+            txtIPa.Text = GameServer.Server.IP
             ' A reply with an empty server name is shown the same way as no reply at all.
-            If Len(fsa.Server.Name) > 0 Then
-                txtname.Text = StripCol(fsa.Server.Name)
-                txtPing.Text = fsa.Server.ping
-                txtSV.Text = fsa.Server.shortversion
-                txtPlayers.Text = fsa.Server.Activeplayers & "/" & fsa.Server.MaxPlayers
-                txtMAP.Text = (fsa.Server.GameType.ToUpper) & "/" & (fsa.Server.Map.ToUpper)
-                If fsa.Server.Password = True Then
+            If Len(GameServer.Server.Name) > 0 Then
+                txtname.Text = StripCol(GameServer.Server.Name)
+                txtPing.Text = GameServer.Server.ping
+                txtSV.Text = GameServer.Server.shortversion
+                txtPlayers.Text = GameServer.Server.Activeplayers & "/" & GameServer.Server.MaxPlayers
+                txtMAP.Text = (GameServer.Server.GameType.ToUpper) & "/" & (GameServer.Server.Map.ToUpper)
+                If GameServer.Server.Password = True Then
                     txtPass.Text = "YES"
                 Else
                     txtPass.Text = "NO"
                 End If
-                If fsa.Server.punkbuster = "1" Then
+                If GameServer.Server.punkbuster = "1" Then
                     txtPunkbuster.Text = "YES"
                 Else
                     txtPunkbuster.Text = "NO"
                 End If
-                If fsa.Server.killcam = "1" Then
+                If GameServer.Server.killcam = "1" Then
                     txtKillCam.Text = "YES"
                 Else
                     txtKillCam.Text = "NO"
                 End If
                 ' A friendlyfire value other than 0 to 3 sets nothing, so the previous server's
                 ' text stays.
-                If fsa.Server.friendlyfire = "1" Then
+                If GameServer.Server.friendlyfire = "1" Then
                     txtFF.Text = "ON"
                 End If
-                If fsa.Server.friendlyfire = "0" Then
+                If GameServer.Server.friendlyfire = "0" Then
                     txtFF.Text = "OFF"
                 End If
-                If fsa.Server.friendlyfire = "2" Then
+                If GameServer.Server.friendlyfire = "2" Then
                     txtFF.Text = "REFLECT"
                 End If
-                If fsa.Server.friendlyfire = "3" Then
+                If GameServer.Server.friendlyfire = "3" Then
                     txtFF.Text = "SHARED"
                 End If
-                txtLMPing.Text = fsa.Server.minping & "ms" & "/" & fsa.Server.maxping & "ms"
+                txtLMPing.Text = GameServer.Server.minping & "ms" & "/" & GameServer.Server.maxping & "ms"
                 ListView1.Items.Clear()
-                Dim listItem21 As New ListViewItem
-                For Each ply As classPlayer In fsa.Players
+                Dim listItem As ListViewItem
+                For Each ply As classPlayer In GameServer.Players
                     ' Names are stripped before they are added, so the name sort orders plain
                     ' names.
-                    listItem21 = ListView1.Items.Add(StripCol(ply.Name))
-                    listItem21.SubItems.Add(ply.Frags)
-                    listItem21.SubItems.Add(ply.Ping)
+                    listItem = ListView1.Items.Add(StripCol(ply.Name))
+                    listItem.SubItems.Add(ply.Frags)
+                    listItem.SubItems.Add(ply.Ping)
                 Next
             Else
                 ListView1.Items.Clear()
@@ -117,24 +116,12 @@ Public Class frmServerInfo
                 txtLMPing.Text = ""
             End If
             If cmbSrt.Text = "NAME" Then
-                Dim l As ColumnHeader
-                l = ListView1.Columns.Item(0)
-                Dim n As SortOrder
-                n = SortOrder.Ascending
-                ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, n)
+                ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, SortOrder.Ascending)
                 ListView1.Sort()
             ElseIf cmbSrt.Text = "FRAGS" Then
-                Dim l As ColumnHeader
-                l = ListView1.Columns.Item(0)
-                Dim n As SortOrder
-                n = SortOrder.Ascending
-                ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, n)
+                ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, SortOrder.Ascending)
                 ListView1.Sort()
-                Dim l2 As ColumnHeader
-                l2 = ListView1.Columns.Item(1)
-                Dim n2 As SortOrder
-                n2 = SortOrder.Descending
-                ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(1, n2)
+                ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(1, SortOrder.Descending)
                 ListView1.Sort()
             End If
         Else
@@ -182,56 +169,42 @@ Public Class frmServerInfo
     End Sub
 
     ''' <summary>
-    ''' If nothing is selected, inx stays 0 and the first server is selected. Past the last item,
+    ''' If nothing is selected, index stays 0 and the first server is selected. Past the last item,
     ''' the out-of-range error is skipped and the current server is queried again.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         On Error Resume Next
-        Dim inx As Integer
-        inx = frmMain.lstServers.SelectedItems.Item(0).Index + 1
-        frmMain.lstServers.Items.Item(inx).Selected = True
+        Dim index As Integer
+        index = frmMain.lstServers.SelectedItems.Item(0).Index + 1
+        frmMain.lstServers.Items.Item(index).Selected = True
         frmMain.Button4_Click(0, e)
     End Sub
 
     ''' <summary>
-    ''' If nothing is selected, inx2 stays 0 and the first server is selected. At the first item,
+    ''' If nothing is selected, index stays 0 and the first server is selected. At the first item,
     ''' index -1 raises an error that is skipped, and the current server is queried again.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
         On Error Resume Next
-        Dim inx2 As Integer
-        inx2 = frmMain.lstServers.SelectedItems.Item(0).Index - 1
-        frmMain.lstServers.Items.Item(inx2).Selected = True
+        Dim index As Integer
+        index = frmMain.lstServers.SelectedItems.Item(0).Index - 1
+        frmMain.lstServers.Items.Item(index).Selected = True
         frmMain.Button4_Click(0, e)
     End Sub
-    Private m_SortingColumn As ColumnHeader
-    Private iPing As Object
     ''' <summary>
     ''' Clicking the Ping column does nothing. Setting cmbSrt.Text raises cmbSrt_TextChanged, which
     ''' sorts the list again.
     ''' </summary>
     Public Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles ListView1.ColumnClick
         If e.Column = 0 Then
-            Dim l As ColumnHeader
-            l = ListView1.Columns.Item(0)
-            Dim n As SortOrder
-            n = SortOrder.Ascending
-            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, n)
+            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, SortOrder.Ascending)
             ListView1.Sort()
             cmbSrt.Text = "NAME"
         ElseIf e.Column = 1 Then
             cmbSrt.Text = "FRAGS"
-            Dim l As ColumnHeader
-            l = ListView1.Columns.Item(0)
-            Dim n As SortOrder
-            n = SortOrder.Ascending
-            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, n)
+            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, SortOrder.Ascending)
             ListView1.Sort()
-            Dim l2 As ColumnHeader
-            l2 = ListView1.Columns.Item(1)
-            Dim n2 As SortOrder
-            n2 = SortOrder.Descending
-            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(1, n2)
+            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(1, SortOrder.Descending)
             ListView1.Sort()
         End If
     End Sub
@@ -262,24 +235,12 @@ Public Class frmServerInfo
     ''' </summary>
     Private Sub cmbSrt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSrt.TextChanged
         If cmbSrt.Text = "NAME" Then
-            Dim l As ColumnHeader
-            l = ListView1.Columns.Item(0)
-            Dim n As SortOrder
-            n = SortOrder.Ascending
-            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, n)
+            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, SortOrder.Ascending)
             ListView1.Sort()
         ElseIf cmbSrt.Text = "FRAGS" Then
-            Dim l As ColumnHeader
-            l = ListView1.Columns.Item(0)
-            Dim n As SortOrder
-            n = SortOrder.Ascending
-            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, n)
+            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(0, SortOrder.Ascending)
             ListView1.Sort()
-            Dim l2 As ColumnHeader
-            l2 = ListView1.Columns.Item(1)
-            Dim n2 As SortOrder
-            n2 = SortOrder.Descending
-            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(1, n2)
+            ListView1.ListViewItemSorter = New ClassSorter.ListViewComparer(1, SortOrder.Descending)
             ListView1.Sort()
         End If
     End Sub
