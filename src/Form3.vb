@@ -44,12 +44,12 @@ Public Class Form3
             frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text = txtIP.Text & ":" & NumPort.Value.ToString
             frmServerEditor.TextBox1.Text = ""
             frmServerEditor.TextBox1.Text = "Windows Registry Editor Version 5.00" & Environment.NewLine & Environment.NewLine & "[HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL]" & Environment.NewLine
-            For ii = 0 To frmServerEditor.ListView1.Items.Count - 1
-                frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & """" & frmServerEditor.ListView1.Items.Item(ii).Text & """"
-                If frmServerEditor.ListView1.Items.Item(ii).Checked = True Then
-                    frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & "=""*checked*" & frmServerEditor.ListView1.Items.Item(ii).SubItems(1).Text & """" & Environment.NewLine
+            For i = 0 To frmServerEditor.ListView1.Items.Count - 1
+                frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & """" & frmServerEditor.ListView1.Items.Item(i).Text & """"
+                If frmServerEditor.ListView1.Items.Item(i).Checked = True Then
+                    frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & "=""*checked*" & frmServerEditor.ListView1.Items.Item(i).SubItems(1).Text & """" & Environment.NewLine
                 Else
-                    frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & "=""" & frmServerEditor.ListView1.Items.Item(ii).SubItems(1).Text & """" & Environment.NewLine
+                    frmServerEditor.TextBox1.Text = frmServerEditor.TextBox1.Text & "=""" & frmServerEditor.ListView1.Items.Item(i).SubItems(1).Text & """" & Environment.NewLine
                 End If
             Next
 
@@ -64,14 +64,14 @@ Public Class Form3
         ' with a second column.
         If Me.Text = "Edit Selected" Then
             txtServName.Text = frmServerEditor.ListView1.SelectedItems(0).Text
-            Dim PPort As String = ""
-            Dim PA As String = ""
-            For iii = (frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Length) - 5 To frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Length - 1
-                PA = PA & frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Chars(iii)
+            Dim IP As String = ""
+            Dim Port As String = ""
+            For i = (frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Length) - 5 To frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Length - 1
+                Port = Port & frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Chars(i)
             Next
-            PPort = frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Replace(":" & PA, "")
-            txtIP.Text = PPort
-            NumPort.Value = CDec(PA)
+            IP = frmServerEditor.ListView1.SelectedItems(0).SubItems(1).Text.Replace(":" & Port, "")
+            txtIP.Text = IP
+            NumPort.Value = CDec(Port)
         End If
     End Sub
 End Class

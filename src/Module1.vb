@@ -40,28 +40,28 @@ Module Module1
             frmMain.lstServers.Items(i).SubItems(2).Text = "..."
         Next
         For check As Object = 0 To frmMain.lstServers.Items.Count - 1
-            Dim outputIP As Object = ""
-            Dim stringFull As Object = ""
+            Dim IP As Object = ""
+            Dim Port As Object = ""
 
             ' The port is taken as the last five characters of the address text, so it must be
             ' exactly five digits. For example, host:28960 gives 28960.
             For i As Object = frmMain.lstServers.Items(check).SubItems(1).Text.Length - 5 To frmMain.lstServers.Items(check).SubItems(1).Text.Length - 1
-                stringFull += frmMain.lstServers.Items(check).SubItems(1).Text.Chars(i)
+                Port += frmMain.lstServers.Items(check).SubItems(1).Text.Chars(i)
             Next
             ' Removing ":" plus the port leaves the host part, so host:28960 gives host.
-            outputIP = frmMain.lstServers.Items(check).SubItems(1).Text.Replace(":" & stringFull, "")
+            IP = frmMain.lstServers.Items(check).SubItems(1).Text.Replace(":" & Port, "")
 
             Dim objGameInfo As New classGameServerResponse
             On Error Resume Next
             ' On Error Resume Next is set, so a failed CInt or query moves on to the next
             ' statement instead of stopping the loop.
-            If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
+            If objGameInfo.GetGameInfo(IP, (CInt(Port))) = True Then
                 If Len(objGameInfo.Server.Name) > 0 Then
                     frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                 Else
                     ' A reply with an empty server name is not taken as an answer, so the server
                     ' is queried a second time before it is marked OFFLINE.
-                    If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
+                    If objGameInfo.GetGameInfo(IP, (CInt(Port))) = True Then
                         If Len(objGameInfo.Server.Name) > 0 Then
                             frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                         Else
@@ -95,21 +95,21 @@ Module Module1
         Next
         For check As Object = 0 To frmMain.lstServers.Items.Count - 1
             If frmMain.lstServers.Items(check).checked = False Then
-                Dim outputIP As Object = ""
-                Dim stringFull As Object = ""
+                Dim IP As Object = ""
+                Dim Port As Object = ""
 
                 For i As Object = frmMain.lstServers.Items(check).SubItems(1).Text.Length - 5 To frmMain.lstServers.Items(check).SubItems(1).Text.Length - 1
-                    stringFull += frmMain.lstServers.Items(check).SubItems(1).Text.Chars(i)
+                    Port += frmMain.lstServers.Items(check).SubItems(1).Text.Chars(i)
                 Next
-                outputIP = frmMain.lstServers.Items(check).SubItems(1).Text.Replace(":" & stringFull, "")
+                IP = frmMain.lstServers.Items(check).SubItems(1).Text.Replace(":" & Port, "")
 
                 Dim objGameInfo As New classGameServerResponse
                 On Error Resume Next
-                If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
+                If objGameInfo.GetGameInfo(IP, (CInt(Port))) = True Then
                     If Len(objGameInfo.Server.Name) > 0 Then
                         frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                     Else
-                        If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
+                        If objGameInfo.GetGameInfo(IP, (CInt(Port))) = True Then
                             If Len(objGameInfo.Server.Name) > 0 Then
                                 frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                             Else
@@ -140,21 +140,21 @@ Module Module1
         Next
         For check As Object = 0 To frmMain.lstServers.Items.Count - 1
             If frmMain.lstServers.Items(check).checked = True Then
-                Dim outputIP As Object = ""
-                Dim stringFull As Object = ""
+                Dim IP As Object = ""
+                Dim Port As Object = ""
 
                 For i As Object = frmMain.lstServers.Items(check).SubItems(1).Text.Length - 5 To frmMain.lstServers.Items(check).SubItems(1).Text.Length - 1
-                    stringFull += frmMain.lstServers.Items(check).SubItems(1).Text.Chars(i)
+                    Port += frmMain.lstServers.Items(check).SubItems(1).Text.Chars(i)
                 Next
-                outputIP = frmMain.lstServers.Items(check).SubItems(1).Text.Replace(":" & stringFull, "")
+                IP = frmMain.lstServers.Items(check).SubItems(1).Text.Replace(":" & Port, "")
 
                 Dim objGameInfo As New classGameServerResponse
                 On Error Resume Next
-                If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
+                If objGameInfo.GetGameInfo(IP, (CInt(Port))) = True Then
                     If Len(objGameInfo.Server.Name) > 0 Then
                         frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                     Else
-                        If objGameInfo.GetGameInfo(outputIP, (CInt(stringFull))) = True Then
+                        If objGameInfo.GetGameInfo(IP, (CInt(Port))) = True Then
                             If Len(objGameInfo.Server.Name) > 0 Then
                                 frmMain.lstServers.Items(check).SubItems(2).text = "OK"
                             Else
