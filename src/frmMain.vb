@@ -24,11 +24,11 @@ Public Class frmMain
     ByVal windowTitle As String) As IntPtr
 #End Region
 
-    Private Sub Form1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmMain_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\CoD2MP_s.exe") Then
             lblAbout1.Top = lblAbout2.Top : lblAbout1.Left = lblAbout2.Left
             kv1 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "1PN", "NOT")
@@ -170,7 +170,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If Me.WindowState = FormWindowState.Normal Then
             If Me.Height < 248 Then Me.Height = 248
             If Me.Width < 480 Then Me.Width = 480
@@ -318,7 +318,7 @@ Public Class frmMain
         frmAbout.Show()
     End Sub
 
-    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         getSrv()
         If kv4 = "True" Then
             On Error Resume Next

@@ -9,7 +9,8 @@ Imports Microsoft.Win32
 Public Class frmServerEditor
 
     ''' <summary>
-    ''' Height and width are stored as strings under the options key. Form2_Load reads them back.
+    ''' Height and width are stored as strings under the options key. frmServerEditor_Load reads them
+    ''' back.
     ''' </summary>
     Private Sub frmServerEditor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'sav size
@@ -17,7 +18,7 @@ Public Class frmServerEditor
         My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\COD2 SL-Options\", "w2", Me.Width, RegistryValueKind.String)
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmServerEditor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ListSrv()
 
         ListView1.Select()
@@ -42,9 +43,9 @@ Public Class frmServerEditor
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Form3.Text = "Add New"
-        Form3.btnAddSave.Text = "Add"
-        Form3.Show()
+        frmServerEntry.Text = "Add New"
+        frmServerEntry.btnAddSave.Text = "Add"
+        frmServerEntry.Show()
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
@@ -85,9 +86,9 @@ Public Class frmServerEditor
             MsgBox("Nothing Selected!", MsgBoxStyle.Critical, "Error")
             Exit Sub
         End If
-        Form3.Text = "Edit Selected"
-        Form3.btnAddSave.Text = "Save"
-        Form3.Show()
+        frmServerEntry.Text = "Edit Selected"
+        frmServerEntry.btnAddSave.Text = "Save"
+        frmServerEntry.Show()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -364,8 +365,8 @@ Public Class frmServerEditor
 
 
     Private Sub frmServerEditor_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        ' These minimums equal the defaults used in Form2_Load, so a stored size below them is
-        ' raised back on the first resize.
+        ' These minimums equal the defaults used in frmServerEditor_Load, so a stored size below them
+        ' is raised back on the first resize.
         If Me.Height < 317 Then
             Me.Height = 317
         End If

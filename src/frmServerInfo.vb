@@ -4,7 +4,7 @@ Imports System.Threading
 Imports Microsoft.Win32
 Imports System.io
 Public Class frmServerInfo
-    Private Sub Form7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmServerInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
     ''' <summary>
@@ -245,7 +245,7 @@ Public Class frmServerInfo
         End If
     End Sub
 
-    Private Sub Form7_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmServerInfo_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
     End Sub
 End Class

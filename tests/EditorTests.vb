@@ -1,6 +1,6 @@
 Public Class EditorTests
     Private ReadOnly Editor As Func(Of COD2SM.frmServerEditor) = Function() COD2SM.My.MyProject.Forms.frmServerEditor
-    Private ReadOnly Entry As Func(Of COD2SM.Form3) = Function() COD2SM.My.MyProject.Forms.Form3
+    Private ReadOnly Entry As Func(Of COD2SM.frmServerEntry) = Function() COD2SM.My.MyProject.Forms.frmServerEntry
 
     ''' <summary>The rows as "name=ip:port", a checked one with "*" before it.</summary>
     Private Function Rows(ByVal list As ListView) As String()

@@ -1,6 +1,6 @@
 Option Compare Text
 
-Public Class Form3
+Public Class frmServerEntry
 
     Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
 
@@ -59,7 +59,7 @@ Public Class Form3
         End If
     End Sub
 
-    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmServerEntry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Fields are filled only when the title is "Edit Selected", and that needs a selected item
         ' with a second column.
         If Me.Text = "Edit Selected" Then
