@@ -90,7 +90,7 @@ Public Class frmMain
     End Sub
 
     Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstServers.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Button1_Click(1, e)
         End If
     End Sub
@@ -122,7 +122,7 @@ Public Class frmMain
         On Error Resume Next
         Dim SelInd As Integer = lstServers.SelectedItems(0).Index
         If SelInd <= 0 And Not lstServers.SelectedItems(0).Selected Then
-            If MsgBox("No Server Selected. Launch COD2 Multiplayer?", 32 Or 4, "No Server Selected") = MsgBoxResult.Yes Then
+            If MsgBox("No Server Selected. Launch COD2 Multiplayer?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "No Server Selected") = MsgBoxResult.Yes Then
                 Shell(My.Application.Info.DirectoryPath & "\CoD2MP_s.exe", AppWinStyle.MinimizedFocus)
                 If kv1 = "True" Then tmrPressNO.Enabled = True : If kv3 = "True" Then tmrCOUNT.Enabled = True
                 If kv3 = "True" Then tmrCOUNT.Enabled = True : count = 3
