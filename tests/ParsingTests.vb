@@ -1,4 +1,4 @@
-''' <summary>The rules under the status and Server Info jobs: the reply's parsing, names, sorting.</summary>
+''' <summary>The rules under the status checks and Server Info: the reply's parsing, names, sorting.</summary>
 Public Class ParsingTests
     <Fact>
     Sub ReplyKeysAnyCaseNoPlayersAndNoReply()
